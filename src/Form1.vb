@@ -41,10 +41,8 @@ Public Class Form1
             progr_1.Value += 10 '20
             ' Only the bare file name is passed; quotes are stripped and re-added so a name with
             ' spaces stays one argument.
-            Process.Start(ofd & "\gr2.exe", """" & OpenFileDialog1.SafeFileName.Replace("""", "") & """ converted.obj")
-            ' The converter is not awaited; this fixed 7 s pause is all the time it gets before
-            ' gr2.exe and granny2.dll are deleted below.
-            Threading.Thread.Sleep(7000)
+            ChDir(ofd)
+            Process.Start(ofd & "\gr2.exe", """" & OpenFileDialog1.SafeFileName.Replace("""", "") & """ converted.obj").WaitForExit()
             progr_1.Value = 100
             File.Delete(ofd & "\gr2.exe")
             File.Delete(ofd & "\granny2.dll")
