@@ -8,7 +8,7 @@ Module Program
             Console.Error.WriteLine("gr2: model not found: " & args(0))
             Return 1
         End If
-        Dim size As Long = New IO.FileInfo(args(0)).Length
+        Dim size As Integer = IO.File.ReadAllBytes(args(0)).Length
         IO.File.WriteAllLines(args(1), {"# " & args(0) & ", " & size & " bytes", "o " & IO.Path.GetFileNameWithoutExtension(args(0))})
         Return 0
     End Function
