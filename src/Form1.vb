@@ -10,6 +10,7 @@ Public Class Form1
     ' This text doubles as the "file chosen" flag tested in btn_res_Click, so both strings must
     ' stay identical.
     lbl_sost.Text = "ФАЙЛ GR2 ЗАГРУЖЕН!!!"
+    ofd = Path.GetDirectoryName(OpenFileDialog1.FileName) 'Выбираем
     End Sub
 
 
@@ -17,7 +18,6 @@ Public Class Form1
     Private Sub btn_gr2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_gr2.Click
         progr_1.Value = 0
         FolderBrowserDialog1.ShowDialog()    'Спросить, папку в которой лежат gr2
-        ofd = FolderBrowserDialog1.SelectedPath 'Выбираем
         OpenFileDialog1.InitialDirectory = FolderBrowserDialog1.SelectedPath  'Открываем папку...
         OpenFileDialog1.ShowDialog() 'Выбор gr2
     End Sub
@@ -46,6 +46,7 @@ Public Class Form1
             progr_1.Value = 100
             File.Delete(ofd & "\gr2.exe")
             File.Delete(ofd & "\granny2.dll")
+            Me.Cursor = Cursors.Default
             MsgBox("Конвертация успешно завершена!", , )
             lbl_sost.Text = "Конвертация успешно завершена!"
         Else

@@ -75,6 +75,16 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub Convert_ModelOutsideChosenFolder_WritesBesideModel()
+        form.Show()
+        Dim other = Directory.CreateDirectory(Path.Combine(folder, "other")).FullName
+        ChooseModel(Path.Combine(other, "unit one.gr2"))
+        Answering(Nothing, AddressOf form.btn_res.PerformClick)
+        Assert.Equal({"# unit one.gr2, 1234 bytes", "o unit one"}, File.ReadAllLines(Path.Combine(other, "converted.obj")))
+        Assert.Equal("MessageBoxForm: ", dialogs.Last())
+    End Sub
+
+    <Fact>
     Public Sub Convert_WithoutModel_AsksForOne()
         form.Show()
         Answering(Nothing, AddressOf form.btn_res.PerformClick)
