@@ -3,14 +3,14 @@ Imports System.IO
 
 Public Class Form1
 
-    Dim ofd As String
+    Dim model_folder As String
 
     'Обработка выбора *.gr2
     Private Sub OpenFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
     ' This text doubles as the "file chosen" flag tested in btn_res_Click, so both strings must
     ' stay identical.
     lbl_sost.Text = "ФАЙЛ GR2 ЗАГРУЖЕН!!!"
-    ofd = Path.GetDirectoryName(OpenFileDialog1.FileName) 'Выбираем
+    model_folder = Path.GetDirectoryName(OpenFileDialog1.FileName) 'Выбираем
     End Sub
 
 
@@ -36,16 +36,16 @@ Public Class Form1
             progr_1.Value = 10
             ' The converter and its DLL are copied into the model folder and removed after the
             ' run.
-            FileCopy(Application.StartupPath & "\Data\granny2.dll", ofd & "\granny2.dll")
-            FileCopy(Application.StartupPath & "\Data\gr2.exe", ofd & "\gr2.exe")
+            FileCopy(Application.StartupPath & "\Data\granny2.dll", model_folder & "\granny2.dll")
+            FileCopy(Application.StartupPath & "\Data\gr2.exe", model_folder & "\gr2.exe")
             progr_1.Value += 10 '20
             ' Only the bare file name is passed; quotes are stripped and re-added so a name with
             ' spaces stays one argument.
-            ChDir(ofd)
-            Process.Start(ofd & "\gr2.exe", """" & OpenFileDialog1.SafeFileName.Replace("""", "") & """ converted.obj").WaitForExit()
+            ChDir(model_folder)
+            Process.Start(model_folder & "\gr2.exe", """" & OpenFileDialog1.SafeFileName.Replace("""", "") & """ converted.obj").WaitForExit()
             progr_1.Value = 100
-            File.Delete(ofd & "\gr2.exe")
-            File.Delete(ofd & "\granny2.dll")
+            File.Delete(model_folder & "\gr2.exe")
+            File.Delete(model_folder & "\granny2.dll")
             Me.Cursor = Cursors.Default
             MsgBox("Конвертация успешно завершена!", , )
             lbl_sost.Text = "Конвертация успешно завершена!"
